@@ -1,7 +1,6 @@
 ' Stand-in for the ActiveX voice control AxVAXEXTENDEDOCXLib.AxVaxExtendedOCX that MainForm hosts.
 ' The real control cannot be had here (no COM, no Windows, no sound device). This one holds the
 ' members and events MainForm uses, in the shapes it calls them. Its licence check knows no valid key.
-Imports System.ComponentModel
 
 Namespace AxVAXEXTENDEDOCXLib
 
@@ -55,6 +54,25 @@ Namespace AxVAXEXTENDEDOCXLib
 		End Sub
 	End Class
 
+	''' <summary>
+	''' A TCP connection to another copy. IP is how this side names the peer and Port is the peer's
+	''' listen port, which each of its messages tells. Kind is the request this side sent or got.
+	''' </summary>
+	Friend Class Peer
+		Public Client As TcpClient
+		Public IP As String
+		Public Port As Integer
+		Public Kind As String
+		Public Deadline As Date
+		Public Closed As Boolean
+	End Class
+
+	''' <summary>
+	''' Copies reach each other over plain TCP: one listener on the listen port and one connection a
+	''' peer. A message is its kind, the sender's listen port, whether the payload is encrypted, and
+	''' the payload. Socket threads only queue work, and the Pump timer does it and raises the events
+	''' on the thread that created the control.
+	''' </summary>
 	Public Class AxVaxExtendedOCX
 		Inherits Control
 		Implements ISupportInitialize
@@ -67,6 +85,20 @@ Namespace AxVAXEXTENDEDOCXLib
 
 		Private LicenceKey As String
 		Private LastError As Integer
+		Private Listener As TcpListener
+		Private ListenPort As Integer
+		Private CryptoKey As String
+		Private CryptographyOn As Boolean
+		Private Busy As Boolean
+		Private NotAvailable As Boolean
+		''' <summary>The call or add this side asked and that has no answer yet.</summary>
+		Private Asking As Peer
+		Private ReadOnly Peers As New List(Of Peer)
+		Private ReadOnly Members As New List(Of Peer)
+		''' <summary>Calls and adds from others that wait for this side's answer.</summary>
+		Private ReadOnly Pending As New List(Of Peer)
+		Private ReadOnly Inbox As New ConcurrentQueue(Of Action)
+		Private WithEvents Pump As New Timer With {.Interval = 20, .Enabled = True}
 
 		''' <summary>
 		''' The designer hands in the saved control state; the stand-in keeps none.
@@ -77,6 +109,14 @@ Namespace AxVAXEXTENDEDOCXLib
 		End Sub
 
 		Public Sub EndInit() Implements ISupportInitialize.EndInit
+		End Sub
+
+		Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+			If disposing Then
+				Pump.Dispose()
+				UnInitialize()
+			End If
+			MyBase.Dispose(disposing)
 		End Sub
 
 		''' <summary>
@@ -104,68 +144,165 @@ Namespace AxVAXEXTENDEDOCXLib
 		End Function
 
 		''' <summary>
-		''' The work behind the licence check: opening the listen port. Nothing in the product calls it.
+		''' The work behind the licence check: opens the listener on all addresses and keeps the
+		''' crypto key. Nothing in the product calls it.
 		''' </summary>
 		Private Function Listen(ByVal ListenPort As Integer, ByVal CryptoKey As String) As Boolean
-			Return Fail(10)
+			Try
+				Listener = New TcpListener(IPAddress.Any, ListenPort)
+				Listener.Start()
+			Catch ex As SocketException
+				Listener = Nothing
+				Return Fail(13)
+			End Try
+			Me.ListenPort = ListenPort
+			Me.CryptoKey = CryptoKey
+			Dim Incoming As TcpListener = Listener
+			Run(Sub() AcceptPeers(Incoming))
+			Return True
 		End Function
 
+		Private Sub AcceptPeers(ByVal Incoming As TcpListener)
+			Try
+				Do
+					Dim Peer As New Peer With {.Client = Incoming.AcceptTcpClient()}
+					Peer.IP = CType(Peer.Client.Client.RemoteEndPoint, IPEndPoint).Address.ToString()
+					Post(Sub() Peers.Add(Peer))
+					Run(Sub() Receive(Peer))
+				Loop
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		''' <summary>
+		''' Closes the listener and every connection without a word, so that members see the
+		''' connection lost, and forgets members and requests.
+		''' </summary>
 		Public Sub UnInitialize()
+			If Listener IsNot Nothing Then
+				Listener.Stop()
+				Listener = Nothing
+			End If
+			For Each Peer As Peer In Peers.ToArray()
+				Close(Peer)
+			Next
+			Members.Clear()
+			Pending.Clear()
+			Asking = Nothing
 		End Sub
 
 		Public Function EnableCryptography() As Boolean
-			Return Fail(10)
+			If String.IsNullOrEmpty(CryptoKey) Then
+				Return Fail(26)
+			End If
+			CryptographyOn = True
+			Return True
 		End Function
 
 		Public Function Connect(ByVal IP As String, ByVal Port As Integer, ByVal Data As String, ByVal TimeOut As Integer) As Boolean
-			Return Fail(10)
+			If Listener Is Nothing Then
+				Return Fail(10)
+			End If
+			If Members.Count > 0 Then
+				Return Fail(24)
+			End If
+			If Asking IsNot Nothing Then
+				Return Fail(25)
+			End If
+			Ask(IP, Port, "CALL", TimeOut)
+			RaiseStatus(51, IP)
+			Return True
 		End Function
 
+		''' <summary>
+		''' Tells every member goodbye and forgets them and any request, asked or pending.
+		''' </summary>
 		Public Sub Disconnect()
+			For Each Peer As Peer In Members
+				Send(Peer, "BYE")
+			Next
+			For Each Peer As Peer In Members.Concat(Pending).Concat({Asking}).ToArray()
+				Close(Peer)
+			Next
+			Members.Clear()
+			Pending.Clear()
+			Asking = Nothing
 		End Sub
 
 		Public Function AcceptIncomingCall(ByVal IP As String, ByVal Port As Integer, ByVal TimeOut As Integer) As Boolean
-			Return Fail(10)
+			Return Answer(IP, Port, "CALL", "OK", 53)
 		End Function
 
 		Public Function CancelIncomingCall(ByVal IP As String, ByVal Port As Integer) As Boolean
-			Return Fail(10)
+			Return Answer(IP, Port, "CALL", "57", 0)
 		End Function
 
 		Public Function AddInConf(ByVal IP As String, ByVal Port As Integer, ByVal Data As String, ByVal TimeOut As Integer) As Boolean
-			Return Fail(10)
+			If Listener Is Nothing Then
+				Return Fail(10)
+			End If
+			If Asking IsNot Nothing Then
+				Return Fail(20)
+			End If
+			If Find(Members, IP, Port) IsNot Nothing Then
+				Return Fail(21)
+			End If
+			Ask(IP, Port, "ADD", TimeOut)
+			RaiseStatus(59, IP)
+			Return True
 		End Function
 
 		Public Function AcceptAddInConf(ByVal IP As String, ByVal Port As Integer, ByVal TimeOut As Integer) As Boolean
-			Return Fail(10)
+			Return Answer(IP, Port, "ADD", "OK", 60)
 		End Function
 
 		Public Function CancelAddInConf(ByVal IP As String, ByVal Port As Integer) As Boolean
-			Return Fail(10)
+			Return Answer(IP, Port, "ADD", "61", 0)
 		End Function
 
 		Public Function SendTextMsg(ByVal Text As String, ByVal Data As String) As Boolean
-			Return Fail(10)
+			If Listener Is Nothing Then
+				Return Fail(10)
+			End If
+			If Members.Count = 0 Then
+				Return Fail(22)
+			End If
+			For Each Peer As Peer In Members
+				Send(Peer, "TEXT", Encoding.UTF8.GetBytes(Text), True)
+			Next
+			Return True
 		End Function
 
 		Public Function SendWhisperTextMsg(ByVal Text As String, ByVal IP As String, ByVal Port As Integer, ByVal Data As String) As Boolean
-			Return Fail(10)
+			If Listener Is Nothing Then
+				Return Fail(10)
+			End If
+			Dim Peer As Peer = Find(Members, IP, Port)
+			If Peer Is Nothing Then
+				Return Fail(22)
+			End If
+			Send(Peer, "WHISPER", Encoding.UTF8.GetBytes(Text), True)
+			Return True
 		End Function
 
 		Public Function EnableBusyState() As Boolean
-			Return Fail(10)
+			Busy = True
+			Return True
 		End Function
 
 		Public Function DisableBusyState() As Boolean
-			Return Fail(10)
+			Busy = False
+			Return True
 		End Function
 
 		Public Function EnableNotAvailableState() As Boolean
-			Return Fail(10)
+			NotAvailable = True
+			Return True
 		End Function
 
 		Public Function DisableNotAvailableState() As Boolean
-			Return Fail(10)
+			NotAvailable = False
+			Return True
 		End Function
 
 		Public Function MuteSpk(ByVal Mute As Boolean) As Boolean
@@ -231,6 +368,247 @@ Namespace AxVAXEXTENDEDOCXLib
 		Public Function SaveRecordingToWaveFile(ByVal FileName As String) As Boolean
 			Return Fail(10)
 		End Function
+
+		Private Sub RaiseStatus(ByVal StatusCode As Integer, ByVal IP As String)
+			RaiseEvent OnStatusEvent(Me, New _DVaxExtendedOCXEvents_OnStatusEventEvent(StatusCode, IP))
+		End Sub
+
+		Private Function Find(ByVal List As List(Of Peer), ByVal IP As String, ByVal Port As Integer) As Peer
+			Return List.Find(Function(Peer) Peer.IP = IP And Peer.Port = Port)
+		End Function
+
+		''' <summary>
+		''' Sends a call or add request to IP and Port and waits TimeOut seconds for the answer.
+		''' </summary>
+		Private Sub Ask(ByVal IP As String, ByVal Port As Integer, ByVal Kind As String, ByVal TimeOut As Integer)
+			Asking = Dial(IP, Port, Kind)
+			Asking.Deadline = Date.Now.AddSeconds(TimeOut)
+		End Sub
+
+		''' <summary>
+		''' Connects to IP and Port in the background; once connected, it sends Kind.
+		''' </summary>
+		Private Function Dial(ByVal IP As String, ByVal Port As Integer, ByVal Kind As String) As Peer
+			Dim Peer As New Peer With {.IP = IP, .Port = Port, .Kind = Kind}
+			Peers.Add(Peer)
+			Run(Sub()
+					Try
+						Peer.Client = New TcpClient(IP, Port)
+					Catch ex As SocketException
+						Post(Sub() Lost(Peer))
+						Return
+					End Try
+					Post(Sub() Opened(Peer))
+				End Sub)
+			Return Peer
+		End Function
+
+		Private Sub Opened(ByVal Peer As Peer)
+			If Peer.Closed Then
+				Peer.Client.Close()
+				Return
+			End If
+			Run(Sub() Receive(Peer))
+			Send(Peer, Peer.Kind)
+			If Peer.Kind = "JOIN" Then
+				Join(Peer, 60)
+			End If
+		End Sub
+
+		''' <summary>
+		''' Answers a pending call or add: "OK" makes the asker a member, a status code refuses.
+		''' </summary>
+		Private Function Answer(ByVal IP As String, ByVal Port As Integer, ByVal Kind As String, ByVal Reply As String, ByVal StatusCode As Integer) As Boolean
+			If Listener Is Nothing Then
+				Return Fail(10)
+			End If
+			Dim Peer As Peer = Pending.Find(Function(P) P.IP = IP And P.Port = Port And P.Kind = Kind)
+			If Peer Is Nothing Then
+				Return Fail(16)
+			End If
+			Pending.Remove(Peer)
+			Send(Peer, Reply)
+			If Reply = "OK" Then
+				Join(Peer, StatusCode)
+			End If
+			Return True
+		End Function
+
+		Private Sub Join(ByVal Peer As Peer, ByVal StatusCode As Integer)
+			Members.Add(Peer)
+			RaiseStatus(StatusCode, Peer.IP)
+		End Sub
+
+		''' <summary>
+		''' Shuts this side's half of the connection: the peer reads what was sent, then the end. The
+		''' socket itself is closed by Receive once the peer closes its half too.
+		''' </summary>
+		Private Sub Close(ByVal Peer As Peer)
+			If Peer Is Nothing Then
+				Return
+			End If
+			Peer.Closed = True
+			Peers.Remove(Peer)
+			Try
+				Peer.Client.Client.Shutdown(SocketShutdown.Send)
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		''' <summary>
+		''' A connection ended or could not be made: an unanswered request fails, and a member is
+		''' lost. Nothing is said for a connection this side closed itself.
+		''' </summary>
+		Private Sub Lost(ByVal Peer As Peer)
+			If Peer.Closed Then
+				Return
+			End If
+			Close(Peer)
+			Pending.Remove(Peer)
+			If Peer Is Asking Then
+				Asking = Nothing
+				RaiseStatus(If(Peer.Kind = "CALL", 50, 62), Peer.IP)
+			ElseIf Members.Remove(Peer) Then
+				RaiseStatus(52, Peer.IP)
+			End If
+		End Sub
+
+		Private Sub Send(ByVal Peer As Peer, ByVal Kind As String, Optional ByVal Payload As Byte() = Nothing, Optional ByVal Secret As Boolean = False)
+			Dim Encrypted As Boolean = Secret And CryptographyOn
+			If Encrypted Then
+				Payload = Cipher(Payload, True)
+			End If
+			If Payload Is Nothing Then
+				Payload = {}
+			End If
+			Dim Message As New MemoryStream()
+			Dim Writer As New BinaryWriter(Message)
+			Writer.Write(Kind)
+			Writer.Write(ListenPort)
+			Writer.Write(Encrypted)
+			Writer.Write(Payload.Length)
+			Writer.Write(Payload)
+			Try
+				Peer.Client.GetStream().Write(Message.GetBuffer(), 0, Message.Length)
+			Catch ex As Exception
+			End Try
+		End Sub
+
+		''' <summary>
+		''' Reads a peer's messages on a socket thread and queues each for the Pump.
+		''' </summary>
+		Private Sub Receive(ByVal Peer As Peer)
+			Try
+				Dim Reader As New BinaryReader(Peer.Client.GetStream())
+				Do
+					Dim Kind As String = Reader.ReadString()
+					Dim Port As Integer = Reader.ReadInt32()
+					Dim Encrypted As Boolean = Reader.ReadBoolean()
+					Dim Payload As Byte() = Reader.ReadBytes(Reader.ReadInt32())
+					Post(Sub() Deliver(Peer, Kind, Port, Encrypted, Payload))
+				Loop
+			Catch ex As Exception
+			End Try
+			Peer.Client.Close()
+			Post(Sub() Lost(Peer))
+		End Sub
+
+		Private Sub Deliver(ByVal Peer As Peer, ByVal Kind As String, ByVal Port As Integer, ByVal Encrypted As Boolean, ByVal Payload As Byte())
+			If Peer.Closed Then
+				Return
+			End If
+			Peer.Port = Port
+			If Encrypted Then
+				If Not CryptographyOn Then
+					RaiseStatus(63, Peer.IP)
+					Return
+				End If
+				Payload = Cipher(Payload, False)
+			End If
+
+			Select Case Kind
+				Case "CALL", "ADD"
+					If Busy Then
+						Send(Peer, "55")
+					ElseIf NotAvailable Then
+						Send(Peer, "56")
+					ElseIf Members.Count > 0 Then
+						Send(Peer, "58")
+					Else
+						Peer.Kind = Kind
+						Pending.Add(Peer)
+						If Kind = "CALL" Then
+							RaiseEvent OnConnectionEvent(Me, New _DVaxExtendedOCXEvents_OnConnectionEventEvent(Peer.IP, Port))
+						Else
+							RaiseEvent OnAddConferenceEvent(Me, New _DVaxExtendedOCXEvents_OnAddConferenceEventEvent(Peer.IP, Port))
+						End If
+					End If
+				Case "55", "56", "57", "58", "61"
+					If Peer Is Asking Then
+						Asking = Nothing
+						Close(Peer)
+						RaiseStatus(CInt(Kind), Peer.IP)
+					End If
+				Case "OK"
+					If Peer Is Asking Then
+						Asking = Nothing
+						If Peer.Kind = "ADD" And Members.Count > 0 Then
+							' The new member joins every other member of this conference.
+							Send(Peer, "MEMBERS", Encoding.UTF8.GetBytes(String.Join(";", Members.Select(Function(P) P.IP & " " & P.Port))))
+						End If
+						Join(Peer, If(Peer.Kind = "CALL", 53, 60))
+					End If
+				Case "MEMBERS"
+					For Each Member As String In Encoding.UTF8.GetString(Payload).Split(";"c)
+						Dial(Member.Split(" "c)(0), CInt(Member.Split(" "c)(1)), "JOIN")
+					Next
+				Case "JOIN"
+					Join(Peer, 60)
+				Case "BYE"
+					Close(Peer)
+					Members.Remove(Peer)
+					RaiseStatus(54, Peer.IP)
+				Case "TEXT"
+					RaiseEvent OnTextEvent(Me, New _DVaxExtendedOCXEvents_OnTextEventEvent(Peer.IP, Encoding.UTF8.GetString(Payload)))
+				Case "WHISPER"
+					RaiseEvent OnWhisperTextEvent(Me, New _DVaxExtendedOCXEvents_OnWhisperTextEventEvent(Peer.IP, Encoding.UTF8.GetString(Payload)))
+			End Select
+		End Sub
+
+		''' <summary>
+		''' AES keyed with the SHA-256 hash of the crypto key. Encrypting puts a fresh IV before the
+		''' data, and decrypting takes it from there.
+		''' </summary>
+		Private Function Cipher(ByVal Data As Byte(), ByVal Encrypt As Boolean) As Byte()
+			Using Engine As Aes = Aes.Create(), Hash As SHA256 = SHA256.Create()
+				Engine.Key = Hash.ComputeHash(Encoding.UTF8.GetBytes(CryptoKey))
+				If Encrypt Then
+					Return Engine.IV.Concat(Engine.CreateEncryptor().TransformFinalBlock(Data, 0, Data.Length)).ToArray()
+				End If
+				Engine.IV = Data.Take(16).ToArray()
+				Return Engine.CreateDecryptor().TransformFinalBlock(Data, 16, Data.Length - 16)
+			End Using
+		End Function
+
+		Private Sub Run(ByVal Work As Threading.ThreadStart)
+			Dim Worker As New Threading.Thread(Work)
+			Worker.IsBackground = True
+			Worker.Start()
+		End Sub
+
+		Private Sub Post(ByVal Work As Action)
+			Inbox.Enqueue(Work)
+		End Sub
+
+		Private Sub Pump_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Pump.Tick
+			Dim Work As Action = Nothing
+			Do While Inbox.TryDequeue(Work)
+				Work()
+			Loop
+			If Asking IsNot Nothing AndAlso Date.Now > Asking.Deadline Then
+				Lost(Asking)
+			End If
+		End Sub
 	End Class
 
 End Namespace

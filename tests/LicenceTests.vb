@@ -1,16 +1,14 @@
 Public Class LicenceTests
+	Inherits FormTest
 
 	<Fact()> _
 	Public Sub OnlineIsRefusedForTheLicenceKey()
-		Using Main As New MainForm(), Boxes As New Dialogs()
-			Main.Show()
-			Assert.NotNull(Main.PicTx.Image)
-			Assert.NotNull(Main.PicRxB.Image)
+		Dim Main As MainForm = Open()
+		Assert.NotNull(Main.PicTx.Image)
+		Assert.NotNull(Main.PicRxB.Image)
 
-			Main.BtnOnline.PerformClick()
+		Main.BtnOnline.PerformClick()
 
-			Dialogs.WaitFor(Function() Boxes.Seen.Count > 0)
-			Assert.Equal({"Invalid License Key."}, Boxes.Seen)
-		End Using
+		Assert.Equal({"Invalid License Key."}, Seen)
 	End Sub
 End Class
