@@ -305,7 +305,7 @@ Public Class MainForm
 
 	End Sub
 
-	Private Sub ChkStartRecording_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ChkStartRecording_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkStartRecording.CheckedChanged
 		If ChkStartRecording.Checked = True Then
 			VaxExtendedOCX.StartRecording()
 		Else

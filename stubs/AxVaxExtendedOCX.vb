@@ -99,6 +99,23 @@ Namespace AxVAXEXTENDEDOCXLib
 		Private ReadOnly Pending As New List(Of Peer)
 		Private ReadOnly Inbox As New ConcurrentQueue(Of Action)
 		Private WithEvents Pump As New Timer With {.Interval = 20, .Enabled = True}
+		Private WithEvents Frames As New Timer With {.Interval = 100, .Enabled = True}
+		''' <summary>Device volumes, 0 to 255.</summary>
+		Private SpkVolume As Integer = 255
+		Private MicVolume As Integer = 255
+		Private SpkMuted As Boolean
+		Private MicMuted As Boolean
+		Private MicBoost As Boolean
+		Private Detecting As Boolean
+		Private VoiceThreshold As Integer
+		''' <summary>Frames that reached the speaker since the last microphone frame.</summary>
+		Private ReadOnly Played As New List(Of Short())
+		Private Recording As Boolean
+		''' <summary>The recorded PCM samples, 8000 Hz, 16-bit, mono.</summary>
+		Private ReadOnly Recorded As New MemoryStream()
+		''' <summary>When and how many bytes came in and went out, for the data rates.</summary>
+		Private ReadOnly InBound As New List(Of KeyValuePair(Of Date, Integer))
+		Private ReadOnly OutBound As New List(Of KeyValuePair(Of Date, Integer))
 
 		''' <summary>
 		''' The designer hands in the saved control state; the stand-in keeps none.
@@ -114,6 +131,7 @@ Namespace AxVAXEXTENDEDOCXLib
 		Protected Overrides Sub Dispose(ByVal disposing As Boolean)
 			If disposing Then
 				Pump.Dispose()
+				Frames.Dispose()
 				UnInitialize()
 			End If
 			MyBase.Dispose(disposing)
@@ -306,67 +324,161 @@ Namespace AxVAXEXTENDEDOCXLib
 		End Function
 
 		Public Function MuteSpk(ByVal Mute As Boolean) As Boolean
-			Return Fail(10)
+			SpkMuted = Mute
+			Return True
 		End Function
 
 		Public Function MuteMic(ByVal Mute As Boolean) As Boolean
-			Return Fail(10)
+			MicMuted = Mute
+			Return True
 		End Function
 
 		Public Function GetSpkVolume() As Integer
-			Return Fail(10)
+			Return SpkVolume
 		End Function
 
 		Public Function GetMicVolume() As Integer
-			Return Fail(10)
+			Return MicVolume
 		End Function
 
 		Public Function SetSpkVolume(ByVal Volume As Integer) As Boolean
-			Return Fail(10)
+			SpkVolume = Volume
+			Return True
 		End Function
 
 		Public Function SetMicVolume(ByVal Volume As Integer) As Boolean
-			Return Fail(10)
+			MicVolume = Volume
+			Return True
 		End Function
 
 		Public Function EnableMicBoost() As Boolean
-			Return Fail(10)
+			MicBoost = True
+			Return True
 		End Function
 
 		Public Function DisableMicBoost() As Boolean
-			Return Fail(10)
+			MicBoost = False
+			Return True
 		End Function
 
-		Public Function EnableVoiceActivityDetection(ByVal Threshold As Integer, ByVal HangOverFrames As Integer) As Boolean
-			Return Fail(10)
+		''' <summary>
+		''' A frame holds voice when its mean absolute sample reaches Threshold. The stand-in takes
+		''' the second argument but does not use it.
+		''' </summary>
+		Public Function EnableVoiceActivityDetection(ByVal Threshold As Integer, ByVal HangOver As Integer) As Boolean
+			VoiceThreshold = Threshold
+			Detecting = True
+			Return True
 		End Function
 
 		Public Function DisableVoiceActivityDetection() As Boolean
-			Return Fail(10)
+			Detecting = False
+			Return True
 		End Function
 
 		Public Function GetInBoundDataRate() As Integer
-			Return 0
+			Return Rate(InBound)
 		End Function
 
 		Public Function GetOutBoundDataRate() As Integer
-			Return 0
+			Return Rate(OutBound)
 		End Function
 
 		Public Function StartRecording() As Boolean
-			Return Fail(10)
+			Recording = True
+			Return True
 		End Function
 
 		Public Function StopRecording() As Boolean
-			Return Fail(10)
+			Recording = False
+			Return True
 		End Function
 
 		Public Function ResetRecording() As Boolean
-			Return Fail(10)
+			Recorded.SetLength(0)
+			Return True
 		End Function
 
+		''' <summary>
+		''' Writes the recording as a RIFF/WAVE file: PCM, 8000 Hz, 16-bit, mono.
+		''' </summary>
 		Public Function SaveRecordingToWaveFile(ByVal FileName As String) As Boolean
-			Return Fail(10)
+			Try
+				Using Wave As New BinaryWriter(File.Create(FileName))
+					Wave.Write(Encoding.ASCII.GetBytes("RIFF"))
+					Wave.Write(CInt(36 + Recorded.Length))
+					Wave.Write(Encoding.ASCII.GetBytes("WAVEfmt "))
+					Wave.Write(16)
+					Wave.Write(CShort(1))
+					Wave.Write(CShort(1))
+					Wave.Write(8000)
+					Wave.Write(16000)
+					Wave.Write(CShort(2))
+					Wave.Write(CShort(16))
+					Wave.Write(Encoding.ASCII.GetBytes("data"))
+					Wave.Write(CInt(Recorded.Length))
+					Recorded.WriteTo(Wave.BaseStream)
+				End Using
+			Catch ex As Exception
+				Return Fail(19)
+			End Try
+			Return True
+		End Function
+
+		''' <summary>
+		''' Bytes counted in the last second.
+		''' </summary>
+		Private Function Rate(ByVal Traffic As List(Of KeyValuePair(Of Date, Integer))) As Integer
+			Traffic.RemoveAll(Function(Entry) Entry.Key < Date.Now.AddSeconds(-1))
+			Return Traffic.Sum(Function(Entry) Entry.Value)
+		End Function
+
+		''' <summary>
+		''' The microphone stand-in: there is no sound device, so each 100 ms frame (800 samples) is
+		''' silence, scaled as a real one would be by the microphone volume and the boost.
+		''' </summary>
+		Private Function Microphone() As Short()
+			Dim Frame(799) As Short
+			For Index As Integer = 0 To Frame.Length - 1
+				Frame(Index) = Clip(Frame(Index) * MicVolume / 255 * If(MicBoost, 2, 1))
+			Next
+			Return Frame
+		End Function
+
+		Private Function Clip(ByVal Sample As Double) As Short
+			Return Math.Max(Short.MinValue, Math.Min(Short.MaxValue, Sample))
+		End Function
+
+		''' <summary>
+		''' Every 100 ms while listening: sends a microphone frame to every member unless the
+		''' microphone is muted or detection finds no voice in it, and adds the frame, mixed with the
+		''' frames played since the last one, to the recording. The speaker stand-in plays nothing.
+		''' </summary>
+		Private Sub Frames_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Frames.Tick
+			If Listener Is Nothing Then
+				Return
+			End If
+			Dim Frame As Short() = Microphone()
+			If Not MicMuted And (Not Detecting OrElse Frame.Average(Function(Sample) Math.Abs(CInt(Sample))) >= VoiceThreshold) Then
+				For Each Peer As Peer In Members
+					Send(Peer, "VOICE", ToBytes(Frame), True)
+				Next
+			End If
+			If Recording Then
+				For Each Other As Short() In Played
+					For Index As Integer = 0 To Frame.Length - 1
+						Frame(Index) = Clip(CInt(Frame(Index)) + Other(Index))
+					Next
+				Next
+				Recorded.Write(ToBytes(Frame), 0, Frame.Length * 2)
+			End If
+			Played.Clear()
+		End Sub
+
+		Private Function ToBytes(ByVal Frame As Short()) As Byte()
+			Dim Bytes(Frame.Length * 2 - 1) As Byte
+			Buffer.BlockCopy(Frame, 0, Bytes, 0, Bytes.Length)
+			Return Bytes
 		End Function
 
 		Private Sub RaiseStatus(ByVal StatusCode As Integer, ByVal IP As String)
@@ -490,6 +602,7 @@ Namespace AxVAXEXTENDEDOCXLib
 			Writer.Write(Payload)
 			Try
 				Peer.Client.GetStream().Write(Message.GetBuffer(), 0, Message.Length)
+				OutBound.Add(New KeyValuePair(Of Date, Integer)(Date.Now, Message.Length))
 			Catch ex As Exception
 			End Try
 		End Sub
@@ -514,6 +627,7 @@ Namespace AxVAXEXTENDEDOCXLib
 		End Sub
 
 		Private Sub Deliver(ByVal Peer As Peer, ByVal Kind As String, ByVal Port As Integer, ByVal Encrypted As Boolean, ByVal Payload As Byte())
+			InBound.Add(New KeyValuePair(Of Date, Integer)(Date.Now, Kind.Length + 10 + Payload.Length))
 			If Peer.Closed Then
 				Return
 			End If
@@ -572,6 +686,12 @@ Namespace AxVAXEXTENDEDOCXLib
 					RaiseEvent OnTextEvent(Me, New _DVaxExtendedOCXEvents_OnTextEventEvent(Peer.IP, Encoding.UTF8.GetString(Payload)))
 				Case "WHISPER"
 					RaiseEvent OnWhisperTextEvent(Me, New _DVaxExtendedOCXEvents_OnWhisperTextEventEvent(Peer.IP, Encoding.UTF8.GetString(Payload)))
+				Case "VOICE"
+					If Not SpkMuted Then
+						Dim Frame(Payload.Length \ 2 - 1) As Short
+						Buffer.BlockCopy(Payload, 0, Frame, 0, Payload.Length)
+						Played.Add(Frame)
+					End If
 			End Select
 		End Sub
 
