@@ -7,51 +7,24 @@ Namespace AxVAXEXTENDEDOCXLib
 	Public Class _DVaxExtendedOCXEvents_OnStatusEventEvent
 		Public statusCode As Integer
 		Public iP As String
-
-		Public Sub New(ByVal statusCode As Integer, ByVal iP As String)
-			Me.statusCode = statusCode
-			Me.iP = iP
-		End Sub
 	End Class
 
 	Public Class _DVaxExtendedOCXEvents_OnConnectionEventEvent
 		Public iP As String
 		Public port As Integer
-
-		Public Sub New(ByVal iP As String, ByVal port As Integer)
-			Me.iP = iP
-			Me.port = port
-		End Sub
 	End Class
 
 	Public Class _DVaxExtendedOCXEvents_OnAddConferenceEventEvent
-		Public iP As String
-		Public port As Integer
-
-		Public Sub New(ByVal iP As String, ByVal port As Integer)
-			Me.iP = iP
-			Me.port = port
-		End Sub
+		Inherits _DVaxExtendedOCXEvents_OnConnectionEventEvent
 	End Class
 
 	Public Class _DVaxExtendedOCXEvents_OnTextEventEvent
 		Public iP As String
 		Public textMsg As String
-
-		Public Sub New(ByVal iP As String, ByVal textMsg As String)
-			Me.iP = iP
-			Me.textMsg = textMsg
-		End Sub
 	End Class
 
 	Public Class _DVaxExtendedOCXEvents_OnWhisperTextEventEvent
-		Public iP As String
-		Public textMsg As String
-
-		Public Sub New(ByVal iP As String, ByVal textMsg As String)
-			Me.iP = iP
-			Me.textMsg = textMsg
-		End Sub
+		Inherits _DVaxExtendedOCXEvents_OnTextEventEvent
 	End Class
 
 	''' <summary>
@@ -482,7 +455,7 @@ Namespace AxVAXEXTENDEDOCXLib
 		End Function
 
 		Private Sub RaiseStatus(ByVal StatusCode As Integer, ByVal IP As String)
-			RaiseEvent OnStatusEvent(Me, New _DVaxExtendedOCXEvents_OnStatusEventEvent(StatusCode, IP))
+			RaiseEvent OnStatusEvent(Me, New _DVaxExtendedOCXEvents_OnStatusEventEvent With {.statusCode = StatusCode, .iP = IP})
 		End Sub
 
 		Private Function Find(ByVal List As List(Of Peer), ByVal IP As String, ByVal Port As Integer) As Peer
@@ -652,9 +625,9 @@ Namespace AxVAXEXTENDEDOCXLib
 						Peer.Kind = Kind
 						Pending.Add(Peer)
 						If Kind = "CALL" Then
-							RaiseEvent OnConnectionEvent(Me, New _DVaxExtendedOCXEvents_OnConnectionEventEvent(Peer.IP, Port))
+							RaiseEvent OnConnectionEvent(Me, New _DVaxExtendedOCXEvents_OnConnectionEventEvent With {.iP = Peer.IP, .port = Port})
 						Else
-							RaiseEvent OnAddConferenceEvent(Me, New _DVaxExtendedOCXEvents_OnAddConferenceEventEvent(Peer.IP, Port))
+							RaiseEvent OnAddConferenceEvent(Me, New _DVaxExtendedOCXEvents_OnAddConferenceEventEvent With {.iP = Peer.IP, .port = Port})
 						End If
 					End If
 				Case "55", "56", "57", "58", "61"
@@ -683,9 +656,9 @@ Namespace AxVAXEXTENDEDOCXLib
 					Members.Remove(Peer)
 					RaiseStatus(54, Peer.IP)
 				Case "TEXT"
-					RaiseEvent OnTextEvent(Me, New _DVaxExtendedOCXEvents_OnTextEventEvent(Peer.IP, Encoding.UTF8.GetString(Payload)))
+					RaiseEvent OnTextEvent(Me, New _DVaxExtendedOCXEvents_OnTextEventEvent With {.iP = Peer.IP, .textMsg = Encoding.UTF8.GetString(Payload)})
 				Case "WHISPER"
-					RaiseEvent OnWhisperTextEvent(Me, New _DVaxExtendedOCXEvents_OnWhisperTextEventEvent(Peer.IP, Encoding.UTF8.GetString(Payload)))
+					RaiseEvent OnWhisperTextEvent(Me, New _DVaxExtendedOCXEvents_OnWhisperTextEventEvent With {.iP = Peer.IP, .textMsg = Encoding.UTF8.GetString(Payload)})
 				Case "VOICE"
 					If Not SpkMuted Then
 						Dim Frame(Payload.Length \ 2 - 1) As Short

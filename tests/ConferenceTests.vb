@@ -69,11 +69,9 @@ Public Class ConferenceTests
 	Public Sub AddedMemberJoinsEveryList()
 		Dim A As MainForm = Online(), B As MainForm = Online(), C As MainForm = Online()
 		Converse(A, B)
-		Answers.Enqueue(DialogResult.Yes)
 
-		Reach(A, C.TxtListenPort.Text, A.BtnAddConversation)
+		Add(A, B, C)
 
-		WaitFor(Function() {A, B, C}.All(Function(Side) Side.ListMembers.Items.Count = 2))
 		Assert.Equal("Add Conference Request: Do you want to accept?", Seen(1))
 		Assert.Equal("Successfully Added Person [IP: 127.0.0.1] in the conversation.", A.EditStatus.Text)
 		Assert.Equal("Successfully Added Person [IP: 127.0.0.1] in the conversation.", B.EditStatus.Text)
@@ -83,9 +81,7 @@ Public Class ConferenceTests
 	Public Sub PrivateTextReachesOnlyThatMember()
 		Dim A As MainForm = Online(), B As MainForm = Online(), C As MainForm = Online()
 		Converse(A, B)
-		Answers.Enqueue(DialogResult.Yes)
-		Reach(A, C.TxtListenPort.Text, A.BtnAddConversation)
-		WaitFor(Function() {A, B, C}.All(Function(Side) Side.ListMembers.Items.Count = 2))
+		Add(A, B, C)
 
 		A.ComboPrivateIP.SelectedIndex = 0
 		A.TextPrivatePort.Text = C.TxtListenPort.Text

@@ -68,6 +68,15 @@ Public MustInherit Class FormTest
 	End Sub
 
 	''' <summary>
+	''' A, in a conversation with B, adds C; C accepts, and all wait until each lists the two others.
+	''' </summary>
+	Protected Sub Add(ByVal A As MainForm, ByVal B As MainForm, ByVal C As MainForm)
+		Answers.Enqueue(DialogResult.Yes)
+		Reach(A, C.TxtListenPort.Text, A.BtnAddConversation)
+		WaitFor(Function() {A, B, C}.All(Function(Side) Side.ListMembers.Items.Count = 2))
+	End Sub
+
+	''' <summary>
 	''' Pumps messages until the condition holds, and fails the test when ten seconds pass first.
 	''' </summary>
 	Protected Shared Sub WaitFor(ByVal Condition As Func(Of Boolean))
