@@ -433,8 +433,9 @@ Namespace AxVAXEXTENDEDOCXLib
 			End If
 			Dim Frame As Short() = Microphone()
 			If Not MicMuted And (Not Detecting OrElse Frame.Average(Function(Sample) Math.Abs(CInt(Sample))) >= VoiceThreshold) Then
+				Dim Voice As Byte() = ToBytes(Frame)
 				For Each Peer As Peer In Members
-					Send(Peer, "VOICE", ToBytes(Frame), True)
+					Send(Peer, "VOICE", Voice, True)
 				Next
 			End If
 			If Recording Then
