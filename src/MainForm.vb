@@ -403,7 +403,7 @@ Public Class MainForm
 		ReturnStatus = MsgBox("Add Conference Request: Do you want to accept?", MsgBoxStyle.YesNo, "Request from IP: " & e.iP)
 
 		If ReturnStatus = MsgBoxResult.Yes Then
-			ReturnStatus = VaxExtendedOCX.AcceptAddInConf(e.iP, CInt(e.port), 15)
+			ReturnStatus = VaxExtendedOCX.AcceptAddInConf(e.iP, e.port, 15)
 
 			If ReturnStatus = False Then
 				ErrorMessages()
@@ -414,7 +414,7 @@ Public Class MainForm
 		' After Yes, ReturnStatus holds the Boolean result of the accept, which never equals
 		' MsgBoxResult.No, so only one branch runs per request.
 		If ReturnStatus = MsgBoxResult.No Then
-			ReturnStatus = VaxExtendedOCX.CancelAddInConf(e.iP, CInt(e.port))
+			ReturnStatus = VaxExtendedOCX.CancelAddInConf(e.iP, e.port)
 
 			If ReturnStatus = False Then
 				ErrorMessages()
@@ -440,7 +440,7 @@ Public Class MainForm
 		If ReturnStatus = MsgBoxResult.Yes Then
 			' As in the conference handler, the accept result replaces the dialog result, so
 			' the No test below cannot also run.
-			ReturnStatus = VaxExtendedOCX.AcceptIncomingCall(e.iP, CInt(e.port), 15)
+			ReturnStatus = VaxExtendedOCX.AcceptIncomingCall(e.iP, e.port, 15)
 
 			If ReturnStatus = False Then
 				ErrorMessages()
@@ -449,7 +449,7 @@ Public Class MainForm
 		End If
 
 		If ReturnStatus = MsgBoxResult.No Then
-			ReturnStatus = VaxExtendedOCX.CancelIncomingCall(e.iP, CInt(e.port))
+			ReturnStatus = VaxExtendedOCX.CancelIncomingCall(e.iP, e.port)
 
 			If ReturnStatus = False Then
 				ErrorMessages()
