@@ -171,7 +171,7 @@ Public Class MainForm
 	''' While checked, the control reports this side as not available. Callers then see status
 	''' 56.
 	''' </summary>
-	Private Sub CheckBoxUnavailable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkUnavailable.CheckedChanged
+	Private Sub ChkUnavailable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkUnavailable.CheckedChanged
 		If ChkUnavailable.Checked = True Then
 			VaxExtendedOCX.EnableNotAvailableState()
 		Else
